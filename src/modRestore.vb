@@ -43,7 +43,7 @@ Module modRestore
             Dim mLine As String
             Dim sAlcoholData() As String
 
-            sParsonId = dirTarget.Substring(dirTarget.LastIndexOf("\") + 1)
+            sParsonId = System.IO.Path.GetFileName(dirTarget)
 
             ' The match is not anchored, so any name containing five digits in a row qualifies.
             If stripePat.Match(sParsonId).Success() = False Then Continue For

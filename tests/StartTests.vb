@@ -1,0 +1,81 @@
+Public Class StartTests
+    Public Sub New()
+        Reset()
+    End Sub
+
+    <Fact>
+    Public Sub SignInTakesOnlyTheRightPair()
+        Dim f As New frmPasswd
+        f.Show()
+        f.txtUserId.Text = "admin"
+        f.txtPass.Text = "wrong"
+        f.btnOK.PerformClick()
+        Assert.Equal({AlcoholTester.My.Resources.frmPasswd_msgMes}, Shown)
+        Assert.True(f.Visible)
+
+        f.txtPass.Text = "admin"
+        f.btnOK.PerformClick()
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub SignInAsksForAMissingField()
+        Dim f As New frmPasswd
+        f.Show()
+        f.btnOK.PerformClick()
+        Assert.Equal(AlcoholTester.My.Resources.frmPasswd_lblMsg_User, f.lblMsg.Text)
+        f.txtUserId.Text = "admin"
+        f.btnOK.PerformClick()
+        Assert.Equal(AlcoholTester.My.Resources.frmPasswd_lblMsg_Passwd, f.lblMsg.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RestoreDBRebuildsResultsAndPerson()
+        WriteFile(Path.Combine(ResultDir, "00007", "161216.txt"), "1612160830" & vbTab & "S1" & vbTab & "015" & vbTab & "1", "1612160930" & vbTab & "S1" & vbTab & "888" & vbTab & "2")
+        WriteFile(Path.Combine(ResultDir, "00007", "161217.txt"), "1612170830" & vbTab & "S1" & vbTab & "005" & vbTab & "3")
+
+        Assert.Equal(0, RestoreDB())
+
+        Dim dt = Query("SELECT IDCODE, DAILY, RESULT FROM ALCOHOL ORDER BY DAILY")
+        Assert.Equal(3, dt.Rows.Count)
+        Assert.Equal("00007", dt.Rows(0)("IDCODE"))
+        Assert.Equal("1612160830", dt.Rows(0)("DAILY"))
+        Dim p = Query("SELECT NAME, NUMCODE FROM PARSON WHERE IDCODE = '00007'")
+        Assert.Equal("00007", p.Rows(0)("NAME"))
+        Assert.Equal(1L, p.Rows(0)("NUMCODE"))
+        ' Once ALCOHOL holds rows, RestoreDB leaves it alone.
+        Assert.Equal(3, RestoreDB())
+    End Sub
+
+    <Fact>
+    Public Sub NgSettingIsSavedAndReadBack()
+        Dim f As New frmMenu
+        f.Show()
+        Assert.Equal("0.15", f.lblNg.Text)
+        f.cmdNg.SelectedIndex = 2
+        f.btnNgSet.PerformClick()
+        Assert.Equal({AlcoholTester.My.Resources.frmMenu_msgMes_NGDone}, Shown)
+        Assert.Equal("0.25", f.lblNg.Text)
+        f.Close()
+
+        Dim g As New frmMenu
+        g.Show()
+        Assert.Equal("0.25", g.lblNg.Text)
+        g.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BrowseReadsTheIdOfTheJoinedRows()
+        SqlUpdate({"IDCODE", "NAME", "NUMCODE"}, "PARSON", {"00002", "Taro", "1"})
+        ResultSave({"1612160830", "S1", "015", "1"}, "00002")
+        Dim f As New frmBrowse
+        f.Show()
+        f.chkAll1.Checked = True
+        f.btnDaySrch.PerformClick()
+        Assert.Equal(1, f.dgvDaily.RowCount)
+        Assert.Equal("00002", f.dgvDaily.Item(1, 0).Value)
+        Assert.Equal("Taro", f.dgvDaily.Item(2, 0).Value)
+        f.Close()
+    End Sub
+End Class

@@ -299,10 +299,10 @@ Module modProc
 
         '転送先の結果フォルダの取得とチェック
         '基本のフォルダの取得とチェック
-        ssResDir = AppPath() + "\Result\"
+        ssResDir = AppPath() + IO.Path.DirectorySeparatorChar + "Result" + IO.Path.DirectorySeparatorChar
 
         'ResultディレクトリにSDカードの内容を書き込む
-        ssResDir = ssResDir & sIDcode & "\"
+        ssResDir = ssResDir & sIDcode & IO.Path.DirectorySeparatorChar
         ' ディレクトリの存在チェック(存在しない場合は新規作成する)
         Dim bExists As Boolean
         bExists = System.IO.Directory.Exists(ssResDir)

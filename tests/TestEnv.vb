@@ -23,15 +23,29 @@ Module TestEnv
         Assert.Equal(0, mdbConn())
         Shown.Clear()
         Answers.Clear()
+        Environment.SetEnvironmentVariable("ALCOHOLTESTER_CARD", Nothing)
         If tmr Is Nothing Then
             tmr = New Timer With {.Interval = 50}
             tmr.Start()
         End If
     End Sub
 
+    ' Makes a new empty folder, attached as the card reader's card and stored as the card drive.
+    Public Function NewCard() As String
+        Dim sCard = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(sCard)
+        Environment.SetEnvironmentVariable("ALCOHOLTESTER_CARD", sCard)
+        Assert.Equal(0, SdDriveSet(sCard))
+        Return sCard
+    End Function
+
     Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+            ' The drive dialog, opened when the stored drive is not attached, is cancelled.
+            If TypeOf f Is frmDrive AndAlso f.Visible Then
+                Shown.Add("frmDrive")
+                CType(f, frmDrive).btnCancel.PerformClick()
+            ElseIf f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Shown.Add(CStr(text.GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)

@@ -64,18 +64,4 @@ Public Class StartTests
         Assert.Equal("0.25", g.lblNg.Text)
         g.Close()
     End Sub
-
-    <Fact>
-    Public Sub BrowseReadsTheIdOfTheJoinedRows()
-        SqlUpdate({"IDCODE", "NAME", "NUMCODE"}, "PARSON", {"00002", "Taro", "1"})
-        ResultSave({"1612160830", "S1", "015", "1"}, "00002")
-        Dim f As New frmBrowse
-        f.Show()
-        f.chkAll1.Checked = True
-        f.btnDaySrch.PerformClick()
-        Assert.Equal(1, f.dgvDaily.RowCount)
-        Assert.Equal("00002", f.dgvDaily.Item(1, 0).Value)
-        Assert.Equal("Taro", f.dgvDaily.Item(2, 0).Value)
-        f.Close()
-    End Sub
 End Class

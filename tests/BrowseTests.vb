@@ -1,3 +1,5 @@
+Imports R = AlcoholTester.My.Resources.Resources
+
 Public Class BrowseTests
     Private ReadOnly f As frmBrowse
 
@@ -37,7 +39,7 @@ Public Class BrowseTests
         f.dtpDayStart.Value = #12/17/2016#
         f.dtpDayEnd.Value = #12/16/2016#
         f.btnDaySrch.PerformClick()
-        Assert.Equal({AlcoholTester.My.Resources.frmBrowse_msgMes_Date}, Shown)
+        Assert.Equal({R.frmBrowse_msgMes_Date}, Shown)
         Assert.Equal(0, f.dgvDaily.RowCount)
     End Sub
 
@@ -46,7 +48,7 @@ Public Class BrowseTests
         f.tab.SelectedIndex = 1
         f.cmbPsn.SelectedIndex = -1
         f.btnPsnSrch.PerformClick()
-        Assert.Equal({AlcoholTester.My.Resources.frmBrowse_msgMes_Sel}, Shown)
+        Assert.Equal({R.frmBrowse_msgMes_Sel}, Shown)
 
         f.txtID.Text = "00002"
         f.chkAll2.Checked = True

@@ -1,3 +1,5 @@
+Imports R = AlcoholTester.My.Resources.Resources
+
 Public Class CardTests
     Public Sub New()
         Reset()
@@ -36,7 +38,7 @@ Public Class CardTests
         Assert.True(fGet.btnGet.Visible)
         fGet.Close()
 
-        Assert.Equal({"frmDrive", "frmDrive", AlcoholTester.My.Resources.frmInfoGet_msgMes_Start1 & Environment.NewLine & AlcoholTester.My.Resources.frmInfoGet_msgMes_Start2, "frmDrive"}, Shown)
+        Assert.Equal({"frmDrive", "frmDrive", R.frmInfoGet_msgMes_Start1 & Environment.NewLine & R.frmInfoGet_msgMes_Start2, "frmDrive"}, Shown)
         Assert.Empty(Directory.GetFiles(sCard))
         Assert.Equal(1, GetEntryParson().Rows.Count)
     End Sub

@@ -1,3 +1,5 @@
+Imports R = AlcoholTester.My.Resources.Resources
+
 Public Class EntryTests
     Private ReadOnly sCard As String
 
@@ -18,7 +20,7 @@ Public Class EntryTests
     Public Sub RegisteringTakesTheFirstFreeCodeAndWritesTheCard()
         Register("Taro")
 
-        Assert.Equal({AlcoholTester.My.Resources.frmName_msgMes_Done}, Shown)
+        Assert.Equal({R.frmName_msgMes_Done}, Shown)
         Dim p = Query("SELECT NAME, NUMCODE FROM PARSON WHERE IDCODE = '00001'")
         Assert.Equal("Taro", p.Rows(0)("NAME"))
         Assert.Equal(1L, p.Rows(0)("NUMCODE"))
@@ -40,7 +42,7 @@ Public Class EntryTests
         SqlUpdate({"IDCODE", "NAME", "NUMCODE"}, "PARSON", {"00001", "Taro", "1"})
         Register("Taro")
 
-        Assert.Equal({AlcoholTester.My.Resources.frmName_msgMes_NotInput, AlcoholTester.My.Resources.frmName_msgMes_AlreadyReg, AlcoholTester.My.Resources.frmName_msgMes_Match}, Shown)
+        Assert.Equal({R.frmName_msgMes_NotInput, R.frmName_msgMes_AlreadyReg, R.frmName_msgMes_Match}, Shown)
         Assert.Equal(1, GetEntryParson().Rows.Count)
         Assert.Empty(Directory.GetFiles(sCard))
     End Sub
@@ -54,7 +56,7 @@ Public Class EntryTests
         f.lstParson.SelectedIndex = 0
         f.btnOK.PerformClick()
 
-        Assert.Equal({AlcoholTester.My.Resources.frmCardCopy_msg_Done}, Shown)
+        Assert.Equal({R.frmCardCopy_msg_Done}, Shown)
         Assert.Equal(2L, Query("SELECT NUMCODE FROM PARSON WHERE IDCODE = '00001'").Rows(0)(0))
         Assert.True(File.Exists(sCard & "00001Taro 2.info"))
         Assert.Equal("00001" & vbCrLf, File.ReadAllText(sCard & "IDCODE.txt"))
@@ -70,7 +72,7 @@ Public Class EntryTests
         f.btnOK.PerformClick()
         f.Close()
 
-        Assert.Equal({AlcoholTester.My.Resources.frmCardCopy_msgMes_AlreadyReg}, Shown)
+        Assert.Equal({R.frmCardCopy_msgMes_AlreadyReg}, Shown)
         Assert.Equal(1L, Query("SELECT NUMCODE FROM PARSON WHERE IDCODE = '00001'").Rows(0)(0))
     End Sub
 End Class

@@ -1,3 +1,5 @@
+Imports R = AlcoholTester.My.Resources.Resources
+
 Public Class ReadTests
     Private ReadOnly sCard As String
 
@@ -36,14 +38,14 @@ Public Class ReadTests
         Assert.Equal(0, SdFileSrch(sCard))
         Assert.Equal(4, Rows("00001"))
         Assert.Equal(File.ReadAllText(sCard & "161217.txt"), File.ReadAllText(Path.Combine(ResultDir, "00001", "161217.txt")))
-        Assert.Equal(Enumerable.Repeat(AlcoholTester.My.Resources.sdFileSrch_msgMes_Done, 3), Shown)
+        Assert.Equal(Enumerable.Repeat(R.sdFileSrch_msgMes_Done, 3), Shown)
     End Sub
 
     <Fact>
     Public Sub ACardWithoutPersonIsNotRead()
         WriteFile(sCard & "161216.txt", Line("1612160830", "012", "1"))
         Assert.Equal(2, SdFileSrch(sCard))
-        Assert.Equal({AlcoholTester.My.Resources.sdFileSrch_msgMes_NoFile}, Shown)
+        Assert.Equal({R.sdFileSrch_msgMes_NoFile}, Shown)
         Assert.Equal(0, Query("SELECT * FROM ALCOHOL").Rows.Count)
     End Sub
 
@@ -74,7 +76,7 @@ Public Class ReadTests
         f.btnOK.PerformClick()
         f.Close()
 
-        Assert.Equal({AlcoholTester.My.Resources.frmRef_msgMes_Folder_Select, AlcoholTester.My.Resources.frmRef_msgMes_Folder_NotExist, AlcoholTester.My.Resources.frmRef_msgMes_SelectName, AlcoholTester.My.Resources.sdFileSrch_msgMes_Done}, Shown)
+        Assert.Equal({R.frmRef_msgMes_Folder_Select, R.frmRef_msgMes_Folder_NotExist, R.frmRef_msgMes_SelectName, R.sdFileSrch_msgMes_Done}, Shown)
         Assert.Equal(1, Rows("00002"))
         Assert.True(File.Exists(Path.Combine(ResultDir, "00002", "161218.txt")))
     End Sub

@@ -1,3 +1,5 @@
+Imports R = AlcoholTester.My.Resources.Resources
+
 Public Class StartTests
     Public Sub New()
         Reset()
@@ -10,7 +12,7 @@ Public Class StartTests
         f.txtUserId.Text = "admin"
         f.txtPass.Text = "wrong"
         f.btnOK.PerformClick()
-        Assert.Equal({AlcoholTester.My.Resources.frmPasswd_msgMes}, Shown)
+        Assert.Equal({R.frmPasswd_msgMes}, Shown)
         Assert.True(f.Visible)
 
         f.txtPass.Text = "admin"
@@ -23,10 +25,10 @@ Public Class StartTests
         Dim f As New frmPasswd
         f.Show()
         f.btnOK.PerformClick()
-        Assert.Equal(AlcoholTester.My.Resources.frmPasswd_lblMsg_User, f.lblMsg.Text)
+        Assert.Equal(R.frmPasswd_lblMsg_User, f.lblMsg.Text)
         f.txtUserId.Text = "admin"
         f.btnOK.PerformClick()
-        Assert.Equal(AlcoholTester.My.Resources.frmPasswd_lblMsg_Passwd, f.lblMsg.Text)
+        Assert.Equal(R.frmPasswd_lblMsg_Passwd, f.lblMsg.Text)
         f.Close()
     End Sub
 
@@ -55,7 +57,7 @@ Public Class StartTests
         Assert.Equal("0.15", f.lblNg.Text)
         f.cmdNg.SelectedIndex = 2
         f.btnNgSet.PerformClick()
-        Assert.Equal({AlcoholTester.My.Resources.frmMenu_msgMes_NGDone}, Shown)
+        Assert.Equal({R.frmMenu_msgMes_NGDone}, Shown)
         Assert.Equal("0.25", f.lblNg.Text)
         f.Close()
 

@@ -20,16 +20,15 @@ Namespace Global.System.Data.OleDb
                     sPath = sPart.Substring(sPart.IndexOf("="c) + 1).Trim().Replace("\"c, IO.Path.DirectorySeparatorChar)
                 End If
             Next
-            Dim bNew As Boolean = Not IO.File.Exists(sPath)
+            ' SQLite reads the file lazily; the count makes a file that is no database fail here. The
+            ' script is read before the file is made, so a missing script leaves no empty database.
+            Dim sSql As String = "SELECT COUNT(*) FROM sqlite_master"
+            If Not IO.File.Exists(sPath) Then
+                sSql = IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(sPath), "alcoholtester.sql"))
+            End If
             Inner = New SqliteConnection("Data Source=" & sPath)
             Inner.Open()
-            Using cmd As SqliteCommand = Inner.CreateCommand()
-                If bNew Then
-                    cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(sPath), "alcoholtester.sql"))
-                Else
-                    ' SQLite reads the file lazily; this makes a file that is no database fail here.
-                    cmd.CommandText = "SELECT COUNT(*) FROM sqlite_master"
-                End If
+            Using cmd As New SqliteCommand(sSql, Inner)
                 cmd.ExecuteNonQuery()
             End Using
         End Sub

@@ -117,8 +117,8 @@ Public Class frmCardCopy
         If True = bDriveFg Then
             'drive select call form
             Call frmDrive.frmShow()
-            ' frmDrive hides itself rather than closing, so Result can still be read here; False
-            ' means the dialog was cancelled.
+            ' frmDrive closes itself; a closed modal form is not disposed, so Result can still be read
+            ' here. False means the dialog was cancelled.
             bSelectFg = frmDrive.Result
             Call frmDrive.Close()
         End If

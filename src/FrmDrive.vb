@@ -27,7 +27,7 @@ Public Class frmDrive
 
     '複写or解除
     Public Sub frmShow()
-        ' Modal; returns when the form hides itself, after which the caller reads Result.
+        ' Modal; returns when the form closes itself, after which the caller reads Result.
         Me.ShowDialog()
     End Sub
 
@@ -82,8 +82,8 @@ Public Class frmDrive
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Result = False
-        ' Hide rather than Close, so the caller can still read Result and then close the form.
-        Me.Hide()
+        ' A closed modal form is not disposed, so the caller can still read Result.
+        Me.Close()
     End Sub
 
 #End Region
@@ -116,9 +116,9 @@ Public Class frmDrive
         MessageBox.Show(My.Resources.frmDrive_msgMes_Done1 + sGroup + My.Resources.frmDrive_msgMes_Done2, My.Resources.frmDrive_msgTitle_Done, _
                         MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-        ' Set before Hide so the value is ready when ShowDialog returns.
+        ' Set before Close so the value is ready when ShowDialog returns.
         Me.Result = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     '選び直し

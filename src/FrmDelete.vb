@@ -150,7 +150,15 @@ Public Class frmDelete
         'delete PARSON Data
         iRc = DelParson(sIdCode, sName)
         'delete ALCOHOL Data
-        iRc = DelAlcohol(sIdCode, sName)
+        If 0 = iRc Then iRc = DelAlcohol(sIdCode, sName)
+        ' A failed database delete stops here, before the files on the card are removed.
+        If 0 <> iRc Then
+            MessageBox.Show(My.Resources.frmDelete_msgMes_Fail, My.Resources.frmDelete_msgTitle_Sure, _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
+            'button enabled
+            Call BtnEnabled(True)
+            Exit Sub
+        End If
         'delete  card info file 
         iRc = FileAllDel(sGroup)
 

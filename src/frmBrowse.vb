@@ -601,8 +601,17 @@ Public Class frmBrowse
             '②　データグリッドビューへ表示
             DbShow(CInt(BTN_MODE.SEARCH))
 
+        Catch ex As ArgumentOutOfRangeException When 0 = dtDb(iTabNum).Rows.Count
+            ' A search that finds nothing ends here where scrolling the empty grid throws; the grid
+            ' is already cleared.
         Catch ex As Exception
-
+            ' A failed query or fill says why, and leaves no earlier result on this tab.
+            dtDb(iTabNum) = New DataTable
+            iDispNum(iTabNum) = 0
+            tab.SelectedTab.Controls.OfType(Of DataGridView)().First().RowCount = 0
+            btnBef.Enabled = False
+            BtnAft.Enabled = False
+            showMessage(enumMessageKind.ERR, enumMessageID.MSG999, ex.Message)
         End Try
 
 
@@ -662,9 +671,6 @@ Public Class frmBrowse
 
                     BtnAft.Enabled = True
                     If dtTmp.Rows.Count <= iEnd Then
-                        ' iDispNum is set only when the last page is reached.
-                        ' tab_SelectedIndexChanged reads it to decide the paging buttons when the
-                        ' user comes back to this tab.
                         iDispNum(iTabNum) = dtTmp.Rows.Count
 
                         iEnd = dtTmp.Rows.Count
@@ -713,6 +719,8 @@ Public Class frmBrowse
                     End If
 
             End Select
+            ' The end of the page shown, which tab_SelectedIndexChanged reads for the paging buttons.
+            iDispNum(iTabNum) = iEnd
 
         Else
             'グリッドビュー設定
@@ -873,10 +881,6 @@ Public Class frmBrowse
         re = showMessage(enumMessageKind.QUE, enumMessageID.QUE001, My.Resources.frmBrowse_msgMes_Print)
 
         If re = Windows.Forms.DialogResult.Yes Then
-
-            'イベントハンドラの追加（クリックするたびに 2枚のページが印刷される場合）
-
-            AddHandler Me.PrintDocument1.PrintPage, AddressOf Me.PrintDocument1_PrintPage
 
             '変数の初期化
             miCnt = 0

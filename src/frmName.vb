@@ -149,10 +149,17 @@ Public Class frmName
 
             '個人コードの採番
             strWhereVal(0) = ""
-            ' Rows with an empty NAME are the unassigned codes. The first one is taken.
-            dtb = modDb.SqlSelect(strSelColum, strNameCol, strWhereVal)
-            '1件目の個人コードの取得
-            strIdCode = dtb.Rows(0).Item(strSelColum(1)).ToString
+            ' Rows with an empty NAME are the unassigned codes. The first one is taken; with none
+            ' left, or a failed query, nothing is registered.
+            Try
+                dtb = modDb.SqlSelect(strSelColum, strNameCol, strWhereVal)
+                '1件目の個人コードの取得
+                strIdCode = dtb.Rows(0).Item(strSelColum(1)).ToString
+            Catch objEx As Exception
+                MessageBox.Show((My.Resources.Resources.frmName_msgMes_FailUpdate), (My.Resources.Resources.frmName_msgTitle_FailUpdate), (MessageBoxButtons.OK), (MessageBoxIcon.Error))
+                dtb = Nothing
+                Exit Sub
+            End Try
             '練習名を初期化
             strSelColum(0) = "IDCODE" : strSelColum(1) = "NAME" : strSelColum(2) = "NUMCODE"
             strUpdVal(0) = strIdCode : strUpdVal(1) = strNameVal(0) : strUpdVal(2) = "1"

@@ -79,6 +79,8 @@ Module modDb
 		    da = New OleDbDataAdapter(cmd)
 		    da.Fill(dt)
 		Catch ex As Exception
+			' A failed query is the caller's to handle; an empty table would read as no rows.
+			Throw
         Finally
             cmd = Nothing
             da = Nothing
@@ -169,7 +171,8 @@ Module modDb
 		End if
 
 		For ivalX = 0 To UBound(sVal)
-			If (Not(0 = ivalX)) Then
+			' After the join condition of mdbSelectHead the first criterion is joined with AND too.
+			If (Not(0 = ivalX)) Or (Not(0 = index)) Then
 			    sSelect += " AND "
 			End If
 			sSelect += sItem(ivalX)
@@ -211,7 +214,7 @@ Module modDb
 		If (Not(0 = index)) Then
 			index = InStr(sTbls, "ALCOHOL")
 		    If (Not(0 = index)) Then
-		        sSelect += "WHERE PARSON.ID = ALCOHOL.ID"
+		        sSelect += "WHERE PARSON.IDCODE = ALCOHOL.IDCODE"
 		        Return sSelect
 		    End If
 		End If

@@ -201,8 +201,8 @@ Module modProc
     'SDカードのファイル検索
     Public Function SdFileSrch(ByVal sDir As String, Optional ByVal sPsn As String = "") As Integer
         ' sDir must end with a path separator, since names and patterns are appended to it
-        ' directly. Returns 2 when no .info file is found, 3 when a result line cannot be saved, 0
-        ' otherwise.
+        ' directly. Returns 2 when no .info file is found, 3 when a result line or file cannot be
+        ' saved, 0 otherwise.
         Dim psn0 As String
         Dim file As String
         Dim i, j, ret As Integer
@@ -332,6 +332,7 @@ Module modProc
                 If -1 <> ret Then
                     ' 存在
                     ret = FileDfEnt(mPcFile(i), mFile(ret), sIDcode)
+                    If 0 <> ret Then Return ret
                 End If
             Next
         End If
@@ -342,46 +343,58 @@ Module modProc
 
         ' The bound is fixed when the loop starts, so reusing j for the line loop below does not
         ' change the number of passes.
-        For i = 0 To j
-            System.Windows.Forms.Application.DoEvents()
-            sNamNum = My.Resources.sdFileSrch_msgPara_Loading & mFile(i)
-            frmMsg.FileValSet(i + 1, sNamNum)
+        ' The PC copies made by this loop, removed again when it is rolled back.
+        Dim lstCopy As New List(Of String)
+        Try
+            For i = 0 To j
+                System.Windows.Forms.Application.DoEvents()
+                sNamNum = My.Resources.sdFileSrch_msgPara_Loading & mFile(i)
+                frmMsg.FileValSet(i + 1, sNamNum)
 
-            '事前取得分の削除
-            If 0 >= InStr(mFile(i), "IDCODE.txt") Then
-                file = Replace(mFile(i), sDir, "")
-                ssPcFile = ssResDir & file  'チェックファイル用
-                ' Only card files with no PC copy are imported, and each is imported whole.
-                ret = Array.IndexOf(mPcFile, ssPcFile)
-                If -1 = ret Then
-                    ' 存在しない
-                    sName = FileRead(mFile(i))
-                    If "" <> sName Then
-                        '結果が1行以下？はありえない
-                        alcData = Split(sName, vbNewLine)
-                        For j = LBound(alcData) To UBound(alcData)
-                            If "" = alcData(j) Then Continue For
+                '事前取得分の削除
+                If 0 >= InStr(mFile(i), "IDCODE.txt") Then
+                    file = Replace(mFile(i), sDir, "")
+                    ssPcFile = ssResDir & file  'チェックファイル用
+                    ' Only card files with no PC copy are imported, and each is imported whole.
+                    ret = Array.IndexOf(mPcFile, ssPcFile)
+                    If -1 = ret Then
+                        ' 存在しない
+                        sName = FileRead(mFile(i))
+                        If "" <> sName Then
+                            '結果が1行以下？はありえない
+                            alcData = Split(sName, vbNewLine)
+                            For j = LBound(alcData) To UBound(alcData)
+                                If "" = alcData(j) Then Continue For
 
-                            sFile = Split(alcData(j), vbTab)
-                            ret = ResultSave(sFile, sIDcode)
+                                sFile = Split(alcData(j), vbTab)
+                                ret = ResultSave(sFile, sIDcode)
 
-                            ' A failed insert rolls back every line saved in this loop and returns
-                            ' before the done message.
-                            If 0 <> ret Then
-                                setTrnRollBack()
-                                Return ret
-                            End If
+                                ' A failed insert rolls back every line saved in this loop, removes
+                                ' the copies it made, so that the next read imports those files
+                                ' again, and returns before the done message.
+                                If 0 <> ret Then
+                                    setTrnRollBack()
+                                    lstCopy.ForEach(AddressOf IO.File.Delete)
+                                    Return ret
+                                End If
 
-                            sFile = Nothing
-                        Next
+                                sFile = Nothing
+                            Next
 
-                        alcData = Nothing
+                            alcData = Nothing
+                        End If
+                        '転送結果ファイルのコピー
+                        FileCopy(sDir & file, ssResDir & file)
+                        lstCopy.Add(ssResDir & file)
                     End If
-                    '転送結果ファイルのコピー
-                    FileCopy(sDir & file, ssResDir & file)
                 End If
-            End If
-        Next
+            Next
+        Catch ex As Exception
+            ' A copy that fails, or a line of more than four fields, rolls back in the same way.
+            setTrnRollBack()
+            lstCopy.ForEach(AddressOf IO.File.Delete)
+            Return 3
+        End Try
         setTrnCommit()
         mPcFile = Nothing
         mFile = Nothing
@@ -523,7 +536,7 @@ Module modProc
     Public Function FileRead(ByVal sFile As String) As String
         ' Encoding.Default is the system ANSI code page. Returns "" on any error, so an unreadable
         ' file looks empty.
-        Dim objReader As System.IO.StreamReader
+        Dim objReader As System.IO.StreamReader = Nothing
         Try
             'Shift_JISで読み込み
             '*SHIFT_JISはWindows以外で動作させる場合を考慮してSystem.Text.Encoding.Defaultを使用
@@ -533,6 +546,7 @@ Module modProc
             objReader.Close()
             objReader.Dispose()
         Catch ex As Exception
+            If objReader IsNot Nothing Then objReader.Close()
             FileRead = ""
         End Try
     End Function
@@ -566,6 +580,11 @@ Module modProc
             FileClose(iFile)
             FileAppend = 0
         Catch ex As Exception
+            ' The file number is given back when writing failed after the open.
+            Try
+                If 0 < iFile Then FileClose(iFile)
+            Catch
+            End Try
             FileAppend = 3
         End Try
 
@@ -687,6 +706,8 @@ Module modProc
             System.IO.Directory.Delete(exePath, True)
         End If
 
+        Return ret
+
     End Function
 
     'LogFileの書き込み
@@ -710,6 +731,8 @@ Module modProc
         sDt = sDt & vbNewLine
 
         ret = FileAppend(sFile, sDt)
+
+        Return ret
 
     End Function
 

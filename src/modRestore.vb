@@ -35,6 +35,8 @@ Module modRestore
         Dim stripePat As New Regex("[0-9]{5}")
 
         dirPath = AppPath() & "\Result"
+        ' With no Result folder, as on a new install, there is nothing to restore.
+        If Not System.IO.Directory.Exists(dirPath) Then Exit Function
 
         '結果フォルダ上のすべてのフォルダ毎に実施
         For Each dirTarget In System.IO.Directory.GetDirectories(dirPath)
@@ -49,6 +51,7 @@ Module modRestore
             If stripePat.Match(sParsonId).Success() = False Then Continue For
 
             ret = 0
+            Dim bFail As Boolean = False
 
             SetTrn(GetConn())
 
@@ -72,6 +75,7 @@ Module modRestore
                             Else
                                 ret = 0
                                 RestoreDB = -1
+                                bFail = True
                                 ' Leaves only this file's lines; later files are still read, but
                                 ' the rollback discards them.
                                 Exit For
@@ -81,9 +85,11 @@ Module modRestore
                 End If
             Next
 
-            ' Once -1, RestoreDB stays so, and every later folder is rolled back too.
-            If 0 > RestoreDB Then
+            ' Once -1, RestoreDB stays so, but only the folder that failed is rolled back, and no
+            ' person is written for it.
+            If bFail Then
                 setTrnRollBack()
+                ret = 0
             Else
                 setTrnCommit()
             End If

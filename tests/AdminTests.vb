@@ -50,6 +50,24 @@ Public Class AdminTests
         Assert.True(File.Exists(sCard & "00002Hanako.info"))
     End Sub
 
+    <Fact>
+    Public Sub DeletingStopsWhenTheDatabaseRefuses()
+        Dim sCard = NewCard()
+        File.WriteAllText(sCard & "00001Taro.info", "")
+        ResultSave({"1612160830", "S1", "012", "1"}, "00001")
+        Query("CREATE TRIGGER REFUSE BEFORE UPDATE ON PARSON BEGIN SELECT RAISE(ABORT, 'refused'); END")
+
+        Dim f As New frmDelete
+        f.Show()
+        f.lstInsUnder.SelectedIndex = 0
+        f.btnDel.PerformClick()
+        f.Close()
+
+        Assert.Equal({R.frmDelete_msgMes_Sure, R.frmDelete_msgMes_Fail}, Shown)
+        Assert.Equal(1, Query("SELECT * FROM ALCOHOL").Rows.Count)
+        Assert.True(File.Exists(sCard & "00001Taro.info"))
+    End Sub
+
     Private Sub ChangePass(sId As String, sPass As String, sNewId As String, sNewPass As String, sRePass As String)
         Dim f As New frmPassSet
         f.Show()

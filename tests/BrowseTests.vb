@@ -65,6 +65,24 @@ Public Class BrowseTests
     End Sub
 
     <Fact>
+    Public Sub AFailedSearchSaysSoAndLeavesNoOldRows()
+        f.chkAll1.Checked = True
+        f.btnDaySrch.PerformClick()
+        Assert.Equal(5, f.dgvDaily.RowCount)
+
+        Query("ALTER TABLE ALCOHOL RENAME TO GONE")
+        f.btnDaySrch.PerformClick()
+        Assert.Equal(1, Shown.Count)
+        Assert.Equal(0, f.dgvDaily.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub SelectOverBothTablesKeepsTheJoinAndTheCriterion()
+        Dim dt = SqlSelect({"PARSON.IDCODE", "RESULT"}, {"PARSON", "ALCOHOL"}, {"00002"})
+        Assert.Equal({15L, 40L}, dt.Rows.Cast(Of DataRow).Select(Function(r) CLng(r("RESULT"))).OrderBy(Function(v) v))
+    End Sub
+
+    <Fact>
     Public Sub PagesStepThroughMoreThan200Rows()
         SetTrn(GetConn())
         For i = 1 To 445

@@ -48,6 +48,15 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub RegisteringWithNoFreeCodeLeftSaysSo()
+        Query("UPDATE PARSON SET NAME = 'P' || IDCODE, NUMCODE = 1")
+        Register("Taro")
+
+        Assert.Equal({R.frmName_msgMes_FailUpdate}, Shown)
+        Assert.Empty(Directory.GetFiles(sCard))
+    End Sub
+
+    <Fact>
     Public Sub CopyingWritesTheNextNumberedCard()
         SqlUpdate({"IDCODE", "NAME", "NUMCODE"}, "PARSON", {"00001", "Taro", "1"})
         Dim f As New frmCardCopy

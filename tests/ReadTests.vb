@@ -42,6 +42,23 @@ Public Class ReadTests
     End Sub
 
     <Fact>
+    Public Sub AReadThatFailsIsReadWholeTheNextTime()
+        File.WriteAllText(sCard & "00001Taro.info", "")
+        For Each sDay In {"161213", "161214", "161215", "161217"}
+            WriteFile(sCard & sDay & ".txt", Line(sDay & "0830", "010", "1"))
+        Next
+        WriteFile(sCard & "161216.txt", Line("1612160830", "020", "2"))
+        Query("CREATE TRIGGER REFUSE BEFORE INSERT ON ALCOHOL WHEN NEW.DAILY = '1612160830' BEGIN SELECT RAISE(ABORT, 'refused'); END")
+
+        Assert.Equal(3, SdFileSrch(sCard))
+        Assert.Equal(0, Rows("00001"))
+
+        Query("DROP TRIGGER REFUSE")
+        Assert.Equal(0, SdFileSrch(sCard))
+        Assert.Equal(5, Rows("00001"))
+    End Sub
+
+    <Fact>
     Public Sub ACardWithoutPersonIsNotRead()
         WriteFile(sCard & "161216.txt", Line("1612160830", "012", "1"))
         Assert.Equal(2, SdFileSrch(sCard))

@@ -51,6 +51,31 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub RestoreDBRollsBackOnlyTheFolderThatFails()
+        Query("CREATE TRIGGER REFUSE BEFORE INSERT ON ALCOHOL WHEN NEW.SERIAL = 'BAD' BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        WriteFile(Path.Combine(ResultDir, "00001", "161216.txt"), "1612160830" & vbTab & "BAD" & vbTab & "015" & vbTab & "1")
+        WriteFile(Path.Combine(ResultDir, "00001", "161217.txt"), "1612170830" & vbTab & "S1" & vbTab & "015" & vbTab & "2")
+        For Each sId In {"00002", "00003", "00004"}
+            WriteFile(Path.Combine(ResultDir, sId, "161216.txt"), "1612160830" & vbTab & "S1" & vbTab & "005" & vbTab & "1")
+        Next
+
+        Assert.Equal(-1, RestoreDB())
+
+        Assert.Equal(0, Query("SELECT * FROM ALCOHOL WHERE IDCODE = '00001'").Rows.Count)
+        Assert.Equal(3, Query("SELECT * FROM ALCOHOL").Rows.Count)
+        Assert.Equal(DBNull.Value, Query("SELECT NAME FROM PARSON WHERE IDCODE = '00001'").Rows(0)(0))
+        Assert.Equal(3, Query("SELECT * FROM PARSON WHERE NAME IS NOT NULL").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub RestoreDBWithoutResultFolderOrTableEndsWithoutRows()
+        Directory.Delete(ResultDir, True)
+        Assert.Equal(0, RestoreDB())
+        Query("ALTER TABLE ALCOHOL RENAME TO GONE")
+        Assert.Equal(-1, RestoreDB())
+    End Sub
+
+    <Fact>
     Public Sub NgSettingIsSavedAndReadBack()
         Dim f As New frmMenu
         f.Show()

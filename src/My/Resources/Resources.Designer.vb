@@ -258,6 +258,12 @@ Namespace My.Resources
             End Get
         End Property
         
+        Friend ReadOnly Property frmDelete_msgMes_Fail() As String
+            Get
+                Return ResourceManager.GetString("frmDelete_msgMes_Fail", resourceCulture)
+            End Get
+        End Property
+        
         Friend ReadOnly Property frmDelete_msgMes_NotSelect() As String
             Get
                 Return ResourceManager.GetString("frmDelete_msgMes_NotSelect", resourceCulture)

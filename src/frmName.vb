@@ -110,7 +110,7 @@ Public Class frmName
             strSelColum(2) = "NUMCODE"
 
             If "" = strNameVal(0) Then
-                MessageBox.Show((My.Resources.Resources.frmName_msgMes_NotInput), (My.Resources.Resources.frmName_msgTitle_NotInput), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                MessageBox.Show(My.Resources.frmName_msgMes_NotInput, My.Resources.frmName_msgTitle_NotInput, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 txtName.Select()    'フォーカス設定
                 Exit Sub
             End If
@@ -123,12 +123,12 @@ Public Class frmName
                 strFilename = Dir(strFilename, vbNormal)
             Catch objEx As Exception
                 '対象なしまたはSD不良 ※一旦合わせ
-                MessageBox.Show((My.Resources.Resources.frmName_msgMes_NotFound1 + Environment.NewLine + My.Resources.Resources.frmName_msgMes_NotFound2), (My.Resources.Resources.frmName_msgTitle_NotFound), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                MessageBox.Show(My.Resources.frmName_msgMes_NotFound1 + Environment.NewLine + My.Resources.frmName_msgMes_NotFound2, My.Resources.frmName_msgTitle_NotFound, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Exit Sub
             End Try
 
             If "" <> strFilename Then
-                MessageBox.Show((My.Resources.Resources.frmName_msgMes_AlreadyReg), (My.Resources.Resources.frmName_msgTitle_AlreadyReg), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                MessageBox.Show(My.Resources.frmName_msgMes_AlreadyReg, My.Resources.frmName_msgTitle_AlreadyReg, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Exit Sub
             End If
 
@@ -136,13 +136,13 @@ Public Class frmName
             Try
                 dtb = modDb.SqlSelect(strSelColum, strNameCol, strNameVal)
                 If 0 < dtb.Rows.Count Then
-                    MessageBox.Show((My.Resources.Resources.frmName_msgMes_Match), (My.Resources.Resources.frmName_msgTitle_Match), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                    MessageBox.Show(My.Resources.frmName_msgMes_Match, My.Resources.frmName_msgTitle_Match, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     dtb = Nothing
                     Exit Sub
                 End If
             Catch objEx As Exception
                 'DB不良
-                MessageBox.Show((My.Resources.Resources.frmName_msgMes_FailRead), (My.Resources.Resources.frmName_msgTitle_FailRead), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                MessageBox.Show(My.Resources.frmName_msgMes_FailRead, My.Resources.frmName_msgTitle_FailRead, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 dtb = Nothing
                 Exit Sub
             End Try
@@ -156,7 +156,7 @@ Public Class frmName
                 '1件目の個人コードの取得
                 strIdCode = dtb.Rows(0).Item(strSelColum(1)).ToString
             Catch objEx As Exception
-                MessageBox.Show((My.Resources.Resources.frmName_msgMes_FailUpdate), (My.Resources.Resources.frmName_msgTitle_FailUpdate), (MessageBoxButtons.OK), (MessageBoxIcon.Error))
+                MessageBox.Show(My.Resources.frmName_msgMes_FailUpdate, My.Resources.frmName_msgTitle_FailUpdate, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 dtb = Nothing
                 Exit Sub
             End Try
@@ -165,7 +165,7 @@ Public Class frmName
             strUpdVal(0) = strIdCode : strUpdVal(1) = strNameVal(0) : strUpdVal(2) = "1"
             intRet = modDb.SqlUpdate(strSelColum, strNameCol(0), strUpdVal)
             If 0 <> intRet Then
-                MessageBox.Show((My.Resources.Resources.frmName_msgMes_FailUpdate), (My.Resources.Resources.frmName_msgTitle_FailUpdate), (MessageBoxButtons.OK), (MessageBoxIcon.Error))
+                MessageBox.Show(My.Resources.frmName_msgMes_FailUpdate, My.Resources.frmName_msgTitle_FailUpdate, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
 
@@ -176,7 +176,7 @@ Public Class frmName
             ' which is closed below.
             If 0 = lngRet Then
                 '失敗（SD不良）
-                MessageBox.Show((My.Resources.Resources.frmName_msgMes_SDError), (My.Resources.Resources.frmName_msgTitle_SDError), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                MessageBox.Show(My.Resources.frmName_msgMes_SDError, My.Resources.frmName_msgTitle_SDError, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 ' Writes the claimed row back with "NULL" in place of the name, so the code is not
                 ' left assigned.
                 strUpdVal(0) = strIdCode : strUpdVal(1) = "NULL" : strUpdVal(2) = "1"
@@ -196,7 +196,7 @@ Public Class frmName
             intRet = modProc.FileAppend(strIdFile, strWriteData)
 
             If 0 <> intRet Then
-                MessageBox.Show((My.Resources.Resources.frmName_msgMes_FileError1 + "IDCODE.txt" + My.Resources.Resources.frmName_msgMes_FileError2), ("IDCODE.txt" + My.Resources.Resources.frmName_msgTitle_FileError), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                MessageBox.Show(My.Resources.frmName_msgMes_FileError1 + "IDCODE.txt" + My.Resources.frmName_msgMes_FileError2, "IDCODE.txt" + My.Resources.frmName_msgTitle_FileError, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 ' Removes the empty .info file and reverts the row, so the card and the database
                 ' match again.
                 Kill(strFilePath)
@@ -205,7 +205,7 @@ Public Class frmName
                 Exit Sub
             End If
 
-            MessageBox.Show((My.Resources.Resources.frmName_msgMes_Done), (My.Resources.Resources.frmName_msgTitle_Done), (MessageBoxButtons.OK), (MessageBoxIcon.Information))
+            MessageBox.Show(My.Resources.frmName_msgMes_Done, My.Resources.frmName_msgTitle_Done, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             dtb = Nothing
             Me.Close()

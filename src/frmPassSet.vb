@@ -62,14 +62,14 @@ Public Class frmPassSet
 
         ' The current ID and password are always required, even when only one of them changes.
         If 0 = strUserId.Length Then
-            MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_NotInput), (My.Resources.Resources.frmPassSet_msgTitle_NotInput), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+            MessageBox.Show(My.Resources.frmPassSet_msgMes_NotInput, My.Resources.frmPassSet_msgTitle_NotInput, MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtNewUserId.Select()
             txtUserId.Select()
             Exit Sub
         End If
 
         If 0 = strPass.Length Then
-            MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_NotInputP), (My.Resources.Resources.frmPassSet_msgTitle_NotInput), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+            MessageBox.Show(My.Resources.frmPassSet_msgMes_NotInputP, My.Resources.frmPassSet_msgTitle_NotInput, MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtPass.Select()
             Exit Sub
         End If
@@ -78,7 +78,7 @@ Public Class frmPassSet
         intRet = modPass.PassJudge(strUserId, strPass)
         If 0 <> intRet Then
             '[ダイアログ] IDとパスワードが一致しない
-            MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_PassError_Cur), (My.Resources.Resources.frmPassSet_msgTitle_PassError_Cur), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+            MessageBox.Show(My.Resources.frmPassSet_msgMes_PassError_Cur, My.Resources.frmPassSet_msgTitle_PassError_Cur, MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtPass.Select()
             Exit Sub
         End If
@@ -92,7 +92,7 @@ Public Class frmPassSet
         Else
             '   桁数チェック
             If 5 > strNewUserId.Length Or 20 < strNewUserId.Length Then
-                MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_UCharCnt), (My.Resources.Resources.frmPassSet_msgTitle_UCharCnt), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                MessageBox.Show(My.Resources.frmPassSet_msgMes_UCharCnt, My.Resources.frmPassSet_msgTitle_UCharCnt, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 txtNewUserId.Select()
                 Exit Sub
             End If
@@ -103,7 +103,7 @@ Public Class frmPassSet
             blnPass = False
         Else
             If 5 > strNewPass.Length Or 20 < strNewPass.Length Then
-                MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_PCharCnt), (My.Resources.Resources.frmPassSet_msgTitle_PCharCnt), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                MessageBox.Show(My.Resources.frmPassSet_msgMes_PCharCnt, My.Resources.frmPassSet_msgTitle_PCharCnt, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 txtNewPass.Select()
                 Exit Sub
             Else
@@ -111,7 +111,7 @@ Public Class frmPassSet
                 If strNewPass.Equals(strRePass) Then
                     blnPass = True
                 Else
-                    MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_PassError_New), (My.Resources.Resources.frmPassSet_msgTitle_PassError_New), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+                    MessageBox.Show(My.Resources.frmPassSet_msgMes_PassError_New, My.Resources.frmPassSet_msgTitle_PassError_New, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     txtRePass.Select()
                     Exit Sub
                 End If
@@ -120,25 +120,25 @@ Public Class frmPassSet
 
         ' Both new fields empty means nothing to change.
         If False = blnUserId And False = blnPass Then
-            MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_NotChangeBoth), (My.Resources.Resources.frmPassSet_msgTitle_Confirm), (MessageBoxButtons.OK), (MessageBoxIcon.Information))
+            MessageBox.Show(My.Resources.frmPassSet_msgMes_NotChangeBoth, My.Resources.frmPassSet_msgTitle_Confirm, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
 
         ' The unchanged value is filled with the current one, so PassSetChg always receives both
         ' an ID and a password.
         If True = blnUserId And False = blnPass Then
-            strMessage = (My.Resources.Resources.frmPassSet_msgMes_OnlyU)
+            strMessage = My.Resources.frmPassSet_msgMes_OnlyU
             strNewPass = strPass
         ElseIf False = blnUserId And True = blnPass Then
-            strMessage = (My.Resources.Resources.frmPassSet_msgMes_OnlyPass)
+            strMessage = My.Resources.frmPassSet_msgMes_OnlyPass
             strNewUserId = strUserId
         Else
-            strMessage = (My.Resources.Resources.frmPassSet_msgMes_ChangeBoth)
+            strMessage = My.Resources.frmPassSet_msgMes_ChangeBoth
         End If
 
 
-        ' The button result is cast to Integer and compared with DialogResult.Cancel.
-        intRet = CInt(MessageBox.Show((strMessage), (My.Resources.Resources.frmPassSet_msgTitle_Confirm), (MessageBoxButtons.OKCancel), (MessageBoxIcon.Information)))
+        ' The button result is kept as an Integer and compared with DialogResult.Cancel.
+        intRet = MessageBox.Show(strMessage, My.Resources.frmPassSet_msgTitle_Confirm, MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         If DialogResult.Cancel = intRet Then
             Exit Sub
         End If
@@ -147,12 +147,12 @@ Public Class frmPassSet
 
         ' Any nonzero result is a failure. The form stays open so the user can retry.
         If 0 <> intRet Then
-            MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_Failed), (My.Resources.Resources.frmPassSet_msgTitle_Failed), (MessageBoxButtons.OK), (MessageBoxIcon.Stop))
+            MessageBox.Show(My.Resources.frmPassSet_msgMes_Failed, My.Resources.frmPassSet_msgTitle_Failed, MessageBoxButtons.OK, MessageBoxIcon.Stop)
             btnOK.Select()
             Exit Sub
         End If
 
-        MessageBox.Show((My.Resources.Resources.frmPassSet_msgMes_Done), (My.Resources.Resources.frmPassSet_msgTitle_Done), (MessageBoxButtons.OK), (MessageBoxIcon.Information))
+        MessageBox.Show(My.Resources.frmPassSet_msgMes_Done, My.Resources.frmPassSet_msgTitle_Done, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Me.Close()
 

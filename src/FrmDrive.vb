@@ -51,17 +51,15 @@ Public Class frmDrive
 
     Private Sub frmDrive_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim objDrive As IO.DriveInfo
-        Dim iIdx As Integer
         Dim sDrive As String
 
-        iIdx = -1
         sDrive = SdDriveGet()
 
         Me.cmbDrive.Items.Clear()
         For Each objDrive In IO.DriveInfo.GetDrives()
             If IO.DriveType.Removable = objDrive.DriveType Then
                 ' Only removable drives are offered, named like "E:\".
-                iIdx = Me.cmbDrive.Items.Add(objDrive.Name)
+                Me.cmbDrive.Items.Add(objDrive.Name)
             End If
         Next
 

@@ -24,18 +24,14 @@ Public Class frmDriveTop
 
     Private Sub frmDrive_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim drive As System.IO.DriveInfo
         Dim sDrive As String
-        Dim iDrvIdx As Integer
 
-        iDrvIdx = -1
         sDrive = modProc.SdDriveGet()
 
         cmbDrive.Items.Clear()
-        For Each d As System.IO.DriveInfo In System.IO.DriveInfo.GetDrives()
-            drive = CType(d, System.IO.DriveInfo)
+        For Each drive As System.IO.DriveInfo In System.IO.DriveInfo.GetDrives()
             If IO.DriveType.Removable = drive.DriveType Then
-                iDrvIdx = cmbDrive.Items.Add(drive.Name)
+                cmbDrive.Items.Add(drive.Name)
             End If
         Next
 

@@ -54,33 +54,33 @@ Public Class frmName
     Private Sub ParsonEnt()
         Dim lngRet As Long
         Dim intRet As Integer
-        Dim intFlg As Boolean
-        Dim intWorkFlg As Boolean
+        Dim blnNoDrive As Boolean
+        Dim blnWorkFlg As Boolean
         Dim dtb As DataTable
 
         Dim strSelColum(2) As String
         Dim strWhereVal(0) As String
-        Dim strChkId As String
+        Dim strDrive As String
         Dim strIdCode As String
         Dim strFilename As String
         Dim strIdFile As String
         Dim strWriteData As String
         Dim strFilePath As String
         Dim strUpdVal(2) As String
-        Dim strNameCol(0) As String
+        Dim strTable(0) As String
         Dim strNameVal(0) As String
 
-        strChkId = modProc.SdDriveGet()
-        intFlg = True
-        intWorkFlg = True
+        strDrive = modProc.SdDriveGet()
+        blnNoDrive = True
+        blnWorkFlg = True
 
-        ' strChkId is compared with DriveInfo.Name, so it must be in the same form (e.g. "E:\").
+        ' strDrive is compared with DriveInfo.Name, so it must be in the same form (e.g. "E:\").
         ' It is also used directly as the path prefix below.
-        If (strChkId.Length > 0) Then
+        If (strDrive.Length > 0) Then
             For Each d As IO.DriveInfo In IO.DriveInfo.GetDrives
                 If (d.DriveType = IO.DriveType.Removable) Then
-                    If (d.Name.Equals(strChkId)) Then
-                        intFlg = False
+                    If (d.Name.Equals(strDrive)) Then
+                        blnNoDrive = False
                         Exit For
                     End If
                 End If
@@ -89,21 +89,21 @@ Public Class frmName
 
         ' The stored drive is not a mounted removable drive. The user chooses in frmDrive, and its
         ' Result decides whether to go on.
-        If intFlg = True Then
+        If blnNoDrive = True Then
             frmDrive.frmShow()
-            intWorkFlg = frmDrive.Result
+            blnWorkFlg = frmDrive.Result
             frmDrive.Close()
         End If
 
-        If intWorkFlg = True Then
+        If blnWorkFlg = True Then
 
             ' Read again after the dialog so that the paths below use the current setting.
-            strChkId = modProc.SdDriveGet()
+            strDrive = modProc.SdDriveGet()
             System.Windows.Forms.Application.DoEvents()
 
             strNameVal(0) = txtName.Text
 
-            strNameCol(0) = "PARSON"
+            strTable(0) = "PARSON"
 
             strSelColum(0) = "NAME"
             strSelColum(1) = "IDCODE"
@@ -116,7 +116,7 @@ Public Class frmName
             End If
 
             '個人情報の重複有無の検索（ファイルの検索）
-            strFilename = strChkId + "*.info"
+            strFilename = strDrive + "*.info"
             Try
                 ' Dir returns the first match or an empty string. Any .info file in the card root
                 ' counts as already registered.
@@ -134,7 +134,7 @@ Public Class frmName
 
             '名前の重複有無の検索（DBの検索）
             Try
-                dtb = modDb.SqlSelect(strSelColum, strNameCol, strNameVal)
+                dtb = modDb.SqlSelect(strSelColum, strTable, strNameVal)
                 If 0 < dtb.Rows.Count Then
                     MessageBox.Show(My.Resources.frmName_msgMes_Match, My.Resources.frmName_msgTitle_Match, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     dtb = Nothing
@@ -152,7 +152,7 @@ Public Class frmName
             ' Rows with an empty NAME are the unassigned codes. The first one is taken; with none
             ' left, or a failed query, nothing is registered.
             Try
-                dtb = modDb.SqlSelect(strSelColum, strNameCol, strWhereVal)
+                dtb = modDb.SqlSelect(strSelColum, strTable, strWhereVal)
                 '1件目の個人コードの取得
                 strIdCode = dtb.Rows(0).Item(strSelColum(1)).ToString
             Catch objEx As Exception
@@ -163,14 +163,14 @@ Public Class frmName
             '練習名を初期化
             strSelColum(0) = "IDCODE" : strSelColum(1) = "NAME" : strSelColum(2) = "NUMCODE"
             strUpdVal(0) = strIdCode : strUpdVal(1) = strNameVal(0) : strUpdVal(2) = "1"
-            intRet = modDb.SqlUpdate(strSelColum, strNameCol(0), strUpdVal)
+            intRet = modDb.SqlUpdate(strSelColum, strTable(0), strUpdVal)
             If 0 <> intRet Then
                 MessageBox.Show(My.Resources.frmName_msgMes_FailUpdate, My.Resources.frmName_msgTitle_FailUpdate, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
 
             '個人情報ファイルの作成（空）
-            strFilePath = strChkId + strIdCode + strNameVal(0) + ".info"
+            strFilePath = strDrive + strIdCode + strNameVal(0) + ".info"
             lngRet = modProc.FileCreate(strFilePath)
             ' A zero result means the file was not created. A nonzero result is a file number,
             ' which is closed below.
@@ -180,18 +180,16 @@ Public Class frmName
                 ' Writes the claimed row back with "NULL" in place of the name, so the code is not
                 ' left assigned.
                 strUpdVal(0) = strIdCode : strUpdVal(1) = "NULL" : strUpdVal(2) = "1"
-                intRet = modDb.SqlUpdate(strSelColum, strNameCol(0), strUpdVal)
+                intRet = modDb.SqlUpdate(strSelColum, strTable(0), strUpdVal)
                 Exit Sub
             End If
 
             '個人情報用ファイルのクローズ
-            Dim arrLong(0) As Integer
-            arrLong(0) = CInt(lngRet)
-            Microsoft.VisualBasic.FileClose(arrLong)
+            FileClose(CInt(lngRet))
 
             '個人コードファイルへの書込み
             '既存のファイルに対し追記
-            strIdFile = strChkId + "IDCODE.txt"
+            strIdFile = strDrive + "IDCODE.txt"
             strWriteData = strIdCode + vbNewLine
             intRet = modProc.FileAppend(strIdFile, strWriteData)
 
@@ -201,7 +199,7 @@ Public Class frmName
                 ' match again.
                 Kill(strFilePath)
                 strUpdVal(0) = strIdCode : strUpdVal(1) = "NULL" : strUpdVal(2) = "1"
-                intRet = modDb.SqlUpdate(strSelColum, strNameCol(0), strUpdVal)
+                intRet = modDb.SqlUpdate(strSelColum, strTable(0), strUpdVal)
                 Exit Sub
             End If
 

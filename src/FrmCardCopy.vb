@@ -82,30 +82,30 @@ Public Class frmCardCopy
         Dim iIdx As Integer
         Dim sData As String
         Dim strSelect(0) As String
-        Dim sWrote As String
+        Dim sWriteData As String
         Dim strTable(0) As String
-        Dim sProfileName As String
-        Dim strInsData(2) As String
+        Dim sIdFile As String
+        Dim strColumn(2) As String
         Dim strUpdData(2) As String
-        Dim sGroup As String
-        Dim sUnit As String
+        Dim sDrive As String
+        Dim sIdCode As String
         Dim sNumCode As String
         Dim sFullPath As String
 
         'drive select
-        sGroup = SdDriveGet()
+        sDrive = SdDriveGet()
         ' Assume the stored drive is missing so the drive dialog opens, and assume a selection so
         ' a drive that is found goes straight on.
         bDriveFg = True
         bSelectFg = True
 
-        If 0 < sGroup.Length Then
+        If 0 < sDrive.Length Then
             Dim dlChk As IO.DriveInfo
             For Each dlChk In IO.DriveInfo.GetDrives()
                 If IO.DriveType.Removable = dlChk.DriveType Then
                     ' Exact match against DriveInfo.Name such as "E:\", so the stored drive must
                     ' keep its trailing backslash.
-                    If dlChk.Name.Equals(sGroup) Then
+                    If dlChk.Name.Equals(sDrive) Then
                         'found drive
                         bDriveFg = False
                         Exit For
@@ -126,7 +126,7 @@ Public Class frmCardCopy
         'SDカードが選択された場合
         If True = bSelectFg Then
             '更新されているドライブを再設定
-            sGroup = SdDriveGet()
+            sDrive = SdDriveGet()
 
             If Me.lstParson.SelectedItem Is Nothing Then
                 Exit Sub
@@ -140,12 +140,12 @@ Public Class frmCardCopy
 
             strTable(0) = "PARSON"
             'プロファイルに書く内容項目名
-            strInsData(0) = "NAME"
-            strInsData(1) = "IDCODE"
-            strInsData(2) = "NUMCODE"
+            strColumn(0) = "NAME"
+            strColumn(1) = "IDCODE"
+            strColumn(2) = "NUMCODE"
 
             'カード複写対象者のカードに該当データがあるか検査する
-            sData = sGroup & "*.info"
+            sData = sDrive & "*.info"
             Try
                 ' Any exception from Dir, such as no card in the drive, is reported as a drive
                 ' error.
@@ -167,7 +167,7 @@ Public Class frmCardCopy
 
             Try
                 '複写対象の情報データの取得 PARSON
-                dtData = SqlSelect(strInsData, strTable, strSelect)
+                dtData = SqlSelect(strColumn, strTable, strSelect)
                 If 0 = dtData.Rows.Count Then
                     'データがない場合
                     MessageBox.Show(strSelect(0) + My.Resources.frmCardCopy_msgMes_NotReg, My.Resources.frmCardCopy_msgTitle_NotReg, _
@@ -182,22 +182,22 @@ Public Class frmCardCopy
                 Exit Sub
             End Try
 
-            sUnit = dtData.Rows(0)(strInsData(1)).ToString()
-            sNumCode = dtData.Rows(0)(strInsData(2)).ToString()
+            sIdCode = dtData.Rows(0)(strColumn(1)).ToString()
+            sNumCode = dtData.Rows(0)(strColumn(2)).ToString()
             ' Val returns 0 for empty or non-numeric text, so the first copy gets 1; "4" becomes
             ' "5".
             sNumCode = CStr(Val(sNumCode) + 1)
 
             'PARSONの更新
-            strInsData(0) = "IDCODE"
-            strInsData(1) = "NAME"
-            strInsData(2) = "NUMCODE"
-            strUpdData(0) = sUnit
+            strColumn(0) = "IDCODE"
+            strColumn(1) = "NAME"
+            strColumn(2) = "NUMCODE"
+            strUpdData(0) = sIdCode
             strUpdData(1) = strSelect(0)
             strUpdData(2) = sNumCode
             ' The advanced number is stored before any card file is written, so a later failure
             ' leaves it advanced.
-            iRc = SqlUpdate(strInsData, strTable(0), strUpdData)
+            iRc = SqlUpdate(strColumn, strTable(0), strUpdData)
             If 0 <> iRc Then
                 'SQL File errorを表示する
                 MessageBox.Show(My.Resources.frmCardCopy_msgMes_FailUpdate, My.Resources.frmCardCopy_msgTitle_FailEntry, _
@@ -206,7 +206,7 @@ Public Class frmCardCopy
             End If
 
             'カード複写対象者のカード
-            sFullPath = sGroup & sUnit + strSelect(0) & " " & sNumCode & ".info"
+            sFullPath = sDrive & sIdCode + strSelect(0) & " " & sNumCode & ".info"
             ' A handle of 0 means the file could not be created.
             lFileHnd = FileCreate(sFullPath)
             If 0 = lFileHnd Then
@@ -219,10 +219,10 @@ Public Class frmCardCopy
             FileClose(CInt(lFileHnd))
 
             'カード複写対象者のIDCODE
-            sProfileName = sGroup & "IDCODE.txt"
+            sIdFile = sDrive & "IDCODE.txt"
             ' One IDCODE per line, appended after any already in the file.
-            sWrote = sUnit & vbCrLf
-            iRc = FileAppend(sProfileName, sWrote)
+            sWriteData = sIdCode & vbCrLf
+            iRc = FileAppend(sIdFile, sWriteData)
             If 0 <> iRc Then
                 'write error
                 MessageBox.Show(My.Resources.frmCardCopy_msgMes_File1 + "IDCODE.txt" + My.Resources.frmCardCopy_msgMes_File2, "IDCODE.txt" + My.Resources.frmCardCopy_msgTitle_File, _

@@ -81,7 +81,7 @@ Public Class frmDelete
 
     ''' <summary>解除 parson Data delete </summary>
     Private Sub ParsonDel()
-        Dim sGroup As String
+        Dim sDrive As String
         Dim iIdx As Integer
         Dim sIdCode As String
         Dim sName As String
@@ -123,10 +123,10 @@ Public Class frmDelete
         sName = CStr(dtTbl.Rows(iIdx)("NAME"))
 
         'check sd card existed
-        sGroup = SdDriveGet()
+        sDrive = SdDriveGet()
         ' Matches the "IDCODE" & "NAME" prefix frmCardCopy gives the file; no file means this card
         ' is not the person's.
-        sData = sGroup & sIdCode & sName & "*.info"
+        sData = sDrive & sIdCode & sName & "*.info"
         Try
             ' An exception from Dir, such as no card, is handled the same as not found.
             sData = Dir(sData)
@@ -160,7 +160,7 @@ Public Class frmDelete
             Exit Sub
         End If
         'delete  card info file 
-        iRc = FileAllDel(sGroup)
+        iRc = FileAllDel(sDrive)
 
         'get parson
         Call SetParson()

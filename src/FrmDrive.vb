@@ -90,7 +90,7 @@ Public Class frmDrive
 
     'ドライブの承認
     Private Sub DriveSlct()
-        Dim sGroup As String
+        Dim sDrive As String
         Dim iRc As Integer
 
         ' With DropDownList style the text is empty only when nothing is selected.
@@ -103,15 +103,15 @@ Public Class frmDrive
             Exit Sub
         End If
 
-        sGroup = Me.cmbDrive.Text
-        iRc = SdDriveSet(sGroup)
+        sDrive = Me.cmbDrive.Text
+        iRc = SdDriveSet(sDrive)
         ' A nonzero code means the drive was not stored; the dialog stays open for another choice.
         If 0 <> iRc Then
             MessageBox.Show(My.Resources.frmDrive_msgMes_Fail, My.Resources.frmDrive_msgTitle_Fail, _
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        MessageBox.Show(My.Resources.frmDrive_msgMes_Done1 + sGroup + My.Resources.frmDrive_msgMes_Done2, My.Resources.frmDrive_msgTitle_Done, _
+        MessageBox.Show(My.Resources.frmDrive_msgMes_Done1 + sDrive + My.Resources.frmDrive_msgMes_Done2, My.Resources.frmDrive_msgTitle_Done, _
                         MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         ' Set before Close so the value is ready when ShowDialog returns.

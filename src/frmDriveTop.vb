@@ -53,7 +53,7 @@ Public Class frmDriveTop
 
     Private Sub DriveSlct()
 
-        Dim sStr As String
+        Dim sDrive As String
         Dim iRet As Integer
 
         ' Empty text means no drive was chosen, for example when no removable drive exists.
@@ -63,16 +63,16 @@ Public Class frmDriveTop
             Return
         End If
 
-        sStr = cmbDrive.Text
+        sDrive = cmbDrive.Text
         '-- SDカードドライブのセット
-        iRet = modProc.SdDriveSet(sStr)
+        iRet = modProc.SdDriveSet(sDrive)
         ' On failure the form stays open so another drive can be chosen.
         If 0 <> iRet Then
             MessageBox.Show(My.Resources.frmDrive_msgMes_Fail, My.Resources.frmDrive_msgTitle_Fail, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
 
-        MessageBox.Show(My.Resources.frmDrive_msgMes_Done1 + sStr + My.Resources.frmDrive_msgMes_Done2, My.Resources.frmDrive_msgTitle_Done, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(My.Resources.frmDrive_msgMes_Done1 + sDrive + My.Resources.frmDrive_msgMes_Done2, My.Resources.frmDrive_msgTitle_Done, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Me.Close()
 
     End Sub

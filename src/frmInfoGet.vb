@@ -77,12 +77,12 @@ Public Class frmInfoGet
     Private Function DataGet() As Integer
         Dim sDriveName As String
         Dim bRetry As Boolean
-        Dim bRetCancel As Boolean
+        Dim bSelectFg As Boolean
         Dim iRet As Integer
 
         sDriveName = modProc.SdDriveGet()
         bRetry = True
-        bRetCancel = True
+        bSelectFg = True
         ' With no saved drive the scan is skipped, bRetry stays True and the drive picker opens.
         If 0 < sDriveName.Length Then
             For Each d As System.IO.DriveInfo In System.IO.DriveInfo.GetDrives()
@@ -101,10 +101,10 @@ Public Class frmInfoGet
 
             '-- ドライブ選択
             frmDrive.frmShow()
-            bRetCancel = frmDrive.Result
+            bSelectFg = frmDrive.Result
             frmDrive.Close()
 
-            If bRetCancel Then
+            If bSelectFg Then
                 frmMsg.frmShow(My.Resources.frmInfoGet_msgPara_DontRemove)
 
                 '-- 描画する
@@ -112,7 +112,7 @@ Public Class frmInfoGet
             End If
         End If
 
-        If bRetCancel Then
+        If bSelectFg Then
             ' Reads the drive again because the picker may have stored a different one.
             sDriveName = modProc.SdDriveGet()
         Else

@@ -57,21 +57,21 @@ Module modProc
     Public Function SdDriveGet() As String
         Dim dt As DataTable
 
-        Dim msCol(0) As String
+        Dim sTbl(0) As String
         Dim mwCol(2) As String
         Dim swVal(0) As String
 
         Dim strRet As String = ""
 
         'パラメータ設定
-        msCol(0) = "MASTER"
+        sTbl(0) = "MASTER"
         mwCol(0) = "ITEM"
         mwCol(1) = "SETTING"
         mwCol(2) = "VAL"
         swVal(0) = "SDDRIVE"
 
         Try
-            dt = SqlSelect(mwCol, msCol, swVal)
+            dt = SqlSelect(mwCol, sTbl, swVal)
             ' Returns "" when no SDDRIVE row exists or the query fails.
             If 0 < dt.Rows.Count Then
                 strRet = CType(dt.Rows(0)("VAL"), String)
@@ -91,14 +91,14 @@ Module modProc
         Dim muVal(1) As String
 
         'パラメータ設定
-        Dim msCol As String = "MASTER"
+        Dim sTbl As String = "MASTER"
         muCol(0) = "ITEM"
         muCol(1) = "VAL"
 
         muVal(0) = "SDDRIVE"
         muVal(1) = sDrive
 
-        ret = SqlUpdate(muCol, msCol, muVal)
+        ret = SqlUpdate(muCol, sTbl, muVal)
 
         Return ret
     End Function
@@ -110,7 +110,7 @@ Module modProc
         Dim i As Long
         Dim j As Long
 
-        Dim msCol(0) As String
+        Dim sTbl(0) As String
         Dim mwCol(2) As String
         Dim swVal(0) As String
 
@@ -119,14 +119,14 @@ Module modProc
         Dim sValLen As String = "400"
 
         'パラメータ設定
-        msCol(0) = "MASTER"
+        sTbl(0) = "MASTER"
         mwCol(0) = "ITEM"
         mwCol(1) = "SETTING"
         mwCol(2) = "VAL"
         swVal(0) = "SDFILELEN"
 
         Try
-            dt = SqlSelect(mwCol, msCol, swVal)
+            dt = SqlSelect(mwCol, sTbl, swVal)
             If 0 < dt.Rows.Count Then
                 sValLen = CType(dt.Rows(0)("VAL"), String)
             End If
@@ -151,21 +151,21 @@ Module modProc
     Public Function NgVal() As String
         Dim dt As DataTable
 
-        Dim msCol(0) As String
+        Dim sTbl(0) As String
         Dim mwCol(2) As String
         Dim swVal(0) As String
 
         Dim strRet As String = ""
 
         'パラメータ設定
-        msCol(0) = "MASTER"
+        sTbl(0) = "MASTER"
         mwCol(0) = "ITEM"
         mwCol(1) = "SETTING"
         mwCol(2) = "VAL"
         swVal(0) = "NGVAL"
 
         Try
-            dt = SqlSelect(mwCol, msCol, swVal)
+            dt = SqlSelect(mwCol, sTbl, swVal)
             If 0 < dt.Rows.Count Then
                 strRet = CType(dt.Rows(0)("VAL"), String)
                 strRet = strRet & ";" & dt.Rows(0)("SETTING")
@@ -184,16 +184,16 @@ Module modProc
         Dim dt As DataTable
 
         Dim mwCol(1) As String
-        Dim msCol(0) As String
+        Dim sTbl(0) As String
         Dim swVal(0) As String
 
         'パラメータ設定
-        msCol(0) = "PARSON"
+        sTbl(0) = "PARSON"
         mwCol(0) = "NAME"
         mwCol(1) = "IDCODE"
         swVal(0) = "NOT NULL"
 
-        dt = SqlSelect(mwCol, msCol, swVal)
+        dt = SqlSelect(mwCol, sTbl, swVal)
 
         Return dt
     End Function
@@ -212,13 +212,11 @@ Module modProc
         Dim alcData() As String
 
         Dim sNamNum, sName, sNum, sIDcode As String
-        Dim mwColNamNum, mwColName, mwColNum As String
-        Dim muCol(0) As String
+        Dim sTbl(0) As String
         Dim mwCol() As String
         Dim mwVal() As String
         Dim dt As DataTable
 
-        Dim myConnection As New System.Data.OleDb.OleDbConnection
         Dim iPos As Integer
 
         'SDカード上のファイル一覧取得
@@ -264,34 +262,30 @@ Module modProc
         End If
 
         '検診結果ファイルのDB登録
-        mwColNamNum = "IDCODE"
-        mwColName = "NAME"
         ReDim mwCol(1)
-        mwCol(0) = mwColNamNum
-        mwCol(1) = mwColName
-        muCol(0) = "PARSON"
+        mwCol(0) = "IDCODE"
+        mwCol(1) = "NAME"
+        sTbl(0) = "PARSON"
         ReDim mwVal(1)
         mwVal(0) = sIDcode
         mwVal(1) = sIDcode
 
         ' Both values are the ID code, the same pair RestoreDB writes for a rebuilt person; name
         ' and number are written only when this returns rows.
-        dt = SqlSelect(mwCol, muCol, mwVal)
+        dt = SqlSelect(mwCol, sTbl, mwVal)
 
         If 0 < dt.Rows.Count Then
-            mwColNamNum = "NUMCODE"
-
             ReDim mwCol(2)
             mwCol(0) = "IDCODE"
             mwCol(1) = "NAME"
-            mwCol(2) = mwColNamNum
+            mwCol(2) = "NUMCODE"
 
             ReDim mwVal(2)
             mwVal(0) = sIDcode
             mwVal(1) = sName
             mwVal(2) = sNum
 
-            ret = SqlUpdate(mwCol, muCol(0), mwVal)
+            ret = SqlUpdate(mwCol, sTbl(0), mwVal)
         End If
 
         Dim ssResDir, ssPcFile As String
@@ -338,8 +332,7 @@ Module modProc
         End If
 
         '差分登録
-        myConnection = GetConn()
-        SetTrn(myConnection)
+        SetTrn(GetConn())
 
         ' The bound is fixed when the loop starts, so reusing j for the line loop below does not
         ' change the number of passes.
@@ -467,14 +460,14 @@ Module modProc
         ' Returns the number of matching rows; any error, including a line with fewer than four
         ' fields, returns 0 and the record counts as new.
         Dim muCol(4) As String
-        Dim mwCol(0) As String
+        Dim sTbl(0) As String
         Dim mwVal(4) As String
 
         Dim GtDtTable As DataTable = Nothing
         Dim ret As Integer = 0
 
         'パラメータ設定
-        mwCol(0) = "ALCOHOL"
+        sTbl(0) = "ALCOHOL"
         muCol(0) = "IDCODE"
         muCol(1) = "DAILY"
         muCol(2) = "SERIAL"
@@ -488,7 +481,7 @@ Module modProc
 
         Try
 
-            GtDtTable = SqlSelect(muCol, mwCol, mwVal)
+            GtDtTable = SqlSelect(muCol, sTbl, mwVal)
 
             ret = GtDtTable.Rows.Count
 
@@ -507,13 +500,13 @@ Module modProc
         ' Fields map in order to DAILY, SERIAL, RESULT and RESNUM; more than four fields throws,
         ' fewer leave the rest Nothing. Returns 3 when the insert fails.
         Dim muCol(4) As String
-        Dim msCol As String
+        Dim sTbl As String
         Dim mwVal(4) As String
         Dim ret, i As Integer
 
         ret = 0
         'パラメータ設定
-        msCol = "ALCOHOL"
+        sTbl = "ALCOHOL"
         muCol(0) = "IDCODE"
         muCol(1) = "DAILY"
         muCol(2) = "SERIAL"
@@ -524,7 +517,7 @@ Module modProc
             mwVal(i + 1) = sData(i)
         Next
 
-        i = SqlInsert(muCol, msCol, mwVal)
+        i = SqlInsert(muCol, sTbl, mwVal)
 
         If 0 <> i Then ret = 3
 
@@ -659,19 +652,19 @@ Module modProc
     '登録者の削除(NAMEをNULLに更新する)
     Public Function DelParson(ByVal sId As String, ByVal sName As String) As Integer
         Dim muCol(1) As String
-        Dim msCol As String
+        Dim sTbl As String
         Dim mwVal(1) As String
         Dim ret As Integer
 
         'パラメータ設定
-        msCol = "PARSON"
+        sTbl = "PARSON"
         muCol(0) = "IDCODE"
         muCol(1) = "NAME"
         mwVal(0) = sId
         ' The string "NULL" is passed as the value; results keyed by IDCODE are not touched here.
         mwVal(1) = "NULL"
 
-        ret = SqlUpdate(muCol, msCol, mwVal)
+        ret = SqlUpdate(muCol, sTbl, mwVal)
 
         Return ret
 
@@ -679,7 +672,7 @@ Module modProc
 
     '指定されたpARSONの検診値の削除
     Public Function DelAlcohol(ByVal sId As String, ByVal sName As String) As Integer
-        Dim msCol As String
+        Dim sTbl As String
         Dim mwCol(0) As String
         Dim mwVal(0) As String
         Dim exePath As String
@@ -687,11 +680,11 @@ Module modProc
         Dim blRet As Boolean
 
         'パラメータ設定
-        msCol = "ALCOHOL"
+        sTbl = "ALCOHOL"
         mwCol(0) = "IDCODE"
         mwVal(0) = sId
 
-        ret = SqlDelete(mwCol, msCol, mwVal)
+        ret = SqlDelete(mwCol, sTbl, mwVal)
 
         'ファイル削除
         '実行ファイルのパス取得

@@ -11,16 +11,16 @@ Module modRestore
         Dim dt As DataTable
         Dim i, ret As Integer
 
-        Dim mwCol(0) As String
+        Dim sTbl(0) As String
         Dim msCol(0) As String
         Dim swVal(0) As String
 
         'パラメータ設定
-        mwCol(0) = "ALCOHOL"
+        sTbl(0) = "ALCOHOL"
         msCol(0) = "IDCODE"
         swVal(0) = "NOT NULL"
         Try
-            dt = SqlSelect(msCol, mwCol, swVal)
+            dt = SqlSelect(msCol, sTbl, swVal)
             RestoreDB = dt.Rows.Count
 
             dt.Dispose()  'データテーブル削除
@@ -32,7 +32,7 @@ Module modRestore
         If RestoreDB <> 0 Then Exit Function
 
         Dim dirPath, dirTarget As String
-        Dim stripePat As New Regex("[0-9]{5}")
+        Dim idCodePat As New Regex("[0-9]{5}")
 
         dirPath = AppPath() & "\Result"
         ' With no Result folder, as on a new install, there is nothing to restore.
@@ -41,22 +41,22 @@ Module modRestore
         '結果フォルダ上のすべてのフォルダ毎に実施
         For Each dirTarget In System.IO.Directory.GetDirectories(dirPath)
             Dim sParsonId As String
-            Dim mFileList As String
+            Dim mFile As String
             Dim mLine As String
             Dim sAlcoholData() As String
 
             sParsonId = System.IO.Path.GetFileName(dirTarget)
 
             ' The match is not anchored, so any name containing five digits in a row qualifies.
-            If stripePat.Match(sParsonId).Success() = False Then Continue For
+            If idCodePat.Match(sParsonId).Success() = False Then Continue For
 
             ret = 0
             Dim bFail As Boolean = False
 
             SetTrn(GetConn())
 
-            For Each mFileList In System.IO.Directory.GetFiles(dirTarget, "??????.txt")
-                mLine = FileRead(mFileList)
+            For Each mFile In System.IO.Directory.GetFiles(dirTarget, "??????.txt")
+                mLine = FileRead(mFile)
 
                 If 0 < mLine.Length Then
                     sAlcoholData = Split(mLine, vbNewLine)

@@ -209,11 +209,11 @@ Public Class frmBrowse
     End Sub
 
     Private Sub BtnAft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAft.Click
-        DbShow(CInt(BTN_MODE.AFT))
+        DbShow(BTN_MODE.AFT)
     End Sub
 
     Private Sub btnBef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBef.Click
-        DbShow(CInt(BTN_MODE.BEF))
+        DbShow(BTN_MODE.BEF)
     End Sub
 
     Private Sub InitDgvDaily()
@@ -413,7 +413,6 @@ Public Class frmBrowse
             dt = ufgSQL(strSQL, "PARSON")
 
             Dim sel As DataTable = New DataTable
-            Dim row As DataRow = Nothing
 
             With Me.cmbPsn
                 .DataSource = Nothing
@@ -599,7 +598,7 @@ Public Class frmBrowse
             iDispNum(iTabNum) = 0
 
             '②　データグリッドビューへ表示
-            DbShow(CInt(BTN_MODE.SEARCH))
+            DbShow(BTN_MODE.SEARCH)
 
         Catch ex As ArgumentOutOfRangeException When 0 = dtDb(iTabNum).Rows.Count
             ' A search that finds nothing ends here where scrolling the empty grid throws; the grid
@@ -658,7 +657,7 @@ Public Class frmBrowse
             dgvTmp.RowCount = DGV_ROWS
 
             Select Case iMode
-                Case CInt(BTN_MODE.AFT)
+                Case BTN_MODE.AFT
                     ' The No column is 1-based, so the value in the last grid row equals the
                     ' 0-based table index of the next record. A last row showing "00200" starts
                     ' the next page at table row 200.
@@ -682,7 +681,7 @@ Public Class frmBrowse
                     End If
 
 
-                Case CInt(BTN_MODE.BEF)
+                Case BTN_MODE.BEF
                     ' Taking 1 from the first row's No gives the 0-based index of the first record
                     ' shown, and the page before starts 200 earlier. A first row of "00401" gives
                     ' iEnd 400 and iStart 200. A result at or below 0 snaps back to the first
@@ -701,7 +700,7 @@ Public Class frmBrowse
                         btnBef.Enabled = False
                     End If
 
-                Case CInt(BTN_MODE.SEARCH)
+                Case BTN_MODE.SEARCH
                     ' iStart always comes out at -200 here and is clamped to 0. A new search
                     ' therefore always opens on the first page, with Before off and After on.
                     iEnd = 0
@@ -897,7 +896,6 @@ Public Class frmBrowse
         Dim g As Graphics = e.Graphics
         Dim intYPos As Integer = 0
         Dim intRow As Integer = 0
-        Dim sColHead() As String
         Dim strKeyHead As String
         Dim iPos As Integer
 
@@ -907,8 +905,6 @@ Public Class frmBrowse
         Dim iCol2 As Integer
         Dim strColHead(5) As String
 
-        Dim iCol3 As Integer
-
         strColHead(0) = My.Resources.frmBrowse_dgvHeader1
         strColHead(1) = My.Resources.frmBrowse_dgvHeader2
         strColHead(2) = My.Resources.frmBrowse_dgvHeader3
@@ -916,8 +912,6 @@ Public Class frmBrowse
         strColHead(4) = My.Resources.frmBrowse_dgvHeader5
         strColHead(5) = My.Resources.frmBrowse_dgvHeader6
 
-
-        sColHead = strColHead
         strKeyHead = Label3.Text + " " + lblNg.Text + Label4.Text
 
         If Not e.HasMorePages Then
@@ -932,9 +926,9 @@ Public Class frmBrowse
 
                 Case DB_SRCH.DAY
 
-                    For iCol3 = 0 To dgvDaily.Columns.Count - 1 Step 1
-                        g.DrawString(sColHead(iCol3), New Font("ＭＳ Ｐゴシック", 9), Brushes.Black, iPos, 40)
-                        iPos = iPos + dgvDaily.Columns(iCol3).Width
+                    For iCol = 0 To dgvDaily.Columns.Count - 1 Step 1
+                        g.DrawString(strColHead(iCol), New Font("ＭＳ Ｐゴシック", 9), Brushes.Black, iPos, 40)
+                        iPos = iPos + dgvDaily.Columns(iCol).Width
 
                     Next
 
@@ -991,7 +985,7 @@ Public Class frmBrowse
 
                 Case DB_SRCH.PARSON
                     For iCol = 0 To dgvPerson.Columns.Count - 1 Step 1
-                        g.DrawString(sColHead(iCol), New Font("ＭＳ Ｐゴシック", 9), Brushes.Black, iPos, 40)
+                        g.DrawString(strColHead(iCol), New Font("ＭＳ Ｐゴシック", 9), Brushes.Black, iPos, 40)
                         iPos = iPos + dgvPerson.Columns(iCol).Width
 
                     Next
@@ -1038,7 +1032,7 @@ Public Class frmBrowse
 
                 Case DB_SRCH.NG
                     For iCol = 0 To dgvNG.Columns.Count - 1 Step 1
-                        g.DrawString(sColHead(iCol), New Font("ＭＳ Ｐゴシック", 9), Brushes.Black, iPos, 40)
+                        g.DrawString(strColHead(iCol), New Font("ＭＳ Ｐゴシック", 9), Brushes.Black, iPos, 40)
                         iPos = iPos + dgvNG.Columns(iCol).Width
 
                     Next
